@@ -12,6 +12,15 @@ Public Class Form4
 
     End Sub
 
+    Private Sub Form4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        ' 左ボタンを押した位置を覚えておき、MouseMove でその位置からの移動量だけフォームを動かす
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            mousePoint = New Point(e.X, e.Y)
+        End If
+
+    End Sub
+
     Private Sub Form4_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
 
         ' The bitwise test drags the form even if other buttons are held as well. The form has no
