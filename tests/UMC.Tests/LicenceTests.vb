@@ -33,7 +33,7 @@ Public Class LicenceTests
                            Assert.False(f.LicenseFlg)
                            Assert.Equal("UMC メモリ使用量測定 【試用版】", f.Text)
                            Assert.False(f.詳細設定ToolStripMenuItem.Available)
-                           Assert.Equal(firstRun, My.Settings.FirstRun)
+                           Assert.Equal(shownDate, My.Settings.FirstRun.ToString("yyyy/MM/dd HH:mm:ss"))
                        Next
                    Finally
                        My.Settings.AuthCheck = before
