@@ -70,6 +70,7 @@ Public Class Form4
 
         ' The region uses the size at load time and does not follow later resizing.
         Me.Region = New Drawing.Region(regionPath)
+        regionPath.Dispose()
 
         SetInitial()
 

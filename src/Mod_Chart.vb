@@ -81,9 +81,8 @@ Module Mod_Chart
         ' latest call only.
         ch.ChartAreas.Clear()
 
-        ' Interval is in milliseconds and the integer division keeps whole seconds only, so 2500
-        ' ms becomes 2 and anything under 1000 ms becomes 0.
-        Dim TimerInterval As Integer = Form1.Timer1.Interval \ 1000
+        ' Interval is in milliseconds; seconds keep their fraction, so 2500 ms becomes 2.5.
+        Dim TimerInterval As Double = Form1.Timer1.Interval / 1000
 
         '子ﾁｬｰﾄの初期化
         Select Case sw

@@ -17,6 +17,10 @@ Public Class ModChartTests
                        Assert.Equal(c.Item3, ch.Series.Single().Points(1).XValue, 9)
                        Assert.Equal(3.0, ch.Series.Single().Points(1).YValues(0))
                    Next
+                   ' 1 秒に満たない端数も経過時間に入る
+                   My.Forms.Form1.Timer1.Interval = 1500
+                   Mod_Chart.Add_Chart(ch, True, 2, {0L, 0L}, "物理")
+                   Assert.Equal(1.5, ch.Series.Single().Points(1).XValue)
 
                    ' 最大値は 0 より大きいときだけ両方の Y 軸に渡り、sw が False なら系列を足す
                    Mod_Chart.Add_Chart(ch, False, 10, {0L}, "ｺﾐｯﾄﾁｬｰｼﾞ", False, 80, 900, True)
