@@ -40,29 +40,21 @@ Public Class Form4
 
         Dim regionPath As Drawing.Drawing2D.GraphicsPath
 
-        corners(0) = New Point(0, _
-        20)
+        corners(0) = New Point(0, 20)
 
-        corners(1) = New Point(20, _
-        0)
+        corners(1) = New Point(20, 0)
 
-        corners(2) = New Point(Me.Width - 20, _
-        0)
+        corners(2) = New Point(Me.Width - 20, 0)
 
-        corners(3) = New Point(Me.Width, _
-        20)
+        corners(3) = New Point(Me.Width, 20)
 
-        corners(4) = New Point(Me.Width, _
-        Me.Height - 20)
+        corners(4) = New Point(Me.Width, Me.Height - 20)
 
-        corners(5) = New Point(Me.Width - 20, _
-        Me.Height)
+        corners(5) = New Point(Me.Width - 20, Me.Height)
 
-        corners(6) = New Point(20, _
-        Me.Height)
+        corners(6) = New Point(20, Me.Height)
 
-        corners(7) = New Point(0, _
-        Me.Height - 20)
+        corners(7) = New Point(0, Me.Height - 20)
 
         regionPath = New Drawing.Drawing2D.GraphicsPath()
 
@@ -99,25 +91,25 @@ Public Class Form4
         SetIniFlg = True
 
         ' An interval not in the list falls back to "1秒".
-        Dim num As Integer = Form1.Timer1.Interval
+        Dim interval As Integer = Form1.Timer1.Interval
 
-        If num = 1000 Then
+        If interval = 1000 Then
             ComboBox1.SelectedIndex = 0
-        ElseIf num = 10000 Then
+        ElseIf interval = 10000 Then
             ComboBox1.SelectedIndex = 1
-        ElseIf num = 30000 Then
+        ElseIf interval = 30000 Then
             ComboBox1.SelectedIndex = 2
-        ElseIf num = 60000 Then
+        ElseIf interval = 60000 Then
             ComboBox1.SelectedIndex = 3
-        ElseIf num = 180000 Then
+        ElseIf interval = 180000 Then
             ComboBox1.SelectedIndex = 4
-        ElseIf num = 300000 Then
+        ElseIf interval = 300000 Then
             ComboBox1.SelectedIndex = 5
-        ElseIf num = 600000 Then
+        ElseIf interval = 600000 Then
             ComboBox1.SelectedIndex = 6
-        ElseIf num = 1800000 Then
+        ElseIf interval = 1800000 Then
             ComboBox1.SelectedIndex = 7
-        ElseIf num = 3600000 Then
+        ElseIf interval = 3600000 Then
             ComboBox1.SelectedIndex = 8
         Else
             ComboBox1.SelectedIndex = 0
@@ -125,37 +117,37 @@ Public Class Form4
 
         ' Shown span in seconds is the sample count times the seconds per sample. For example,
         ' 1440 samples at 60000 ms give 86400, which is "24時間".
-        Dim val As Double = Form1.dataLenMax * (Form1.Timer1.Interval / 1000)
+        Dim spanSec As Double = Form1.dataLenMax * (Form1.Timer1.Interval / 1000)
 
         ' ComboBox1 must be set first, because its SelectedIndexChanged rebuilds ComboBox2's list;
         ' a span missing from that rebuilt list cannot be selected here.
-        If val = 60 Then
+        If spanSec = 60 Then
             ComboBox2.SelectedItem = "1分"
-        ElseIf val = 600 Then
+        ElseIf spanSec = 600 Then
             ComboBox2.SelectedItem = "10分"
-        ElseIf val = 1800 Then
+        ElseIf spanSec = 1800 Then
             ComboBox2.SelectedItem = "30分"
-        ElseIf val = 3600 Then
+        ElseIf spanSec = 3600 Then
             ComboBox2.SelectedItem = "1時間"
-        ElseIf val = 18000 Then
+        ElseIf spanSec = 18000 Then
             ComboBox2.SelectedItem = "5時間"
-        ElseIf val = 86400 Then
+        ElseIf spanSec = 86400 Then
             ComboBox2.SelectedItem = "24時間"
-        ElseIf val = 259200 Then
+        ElseIf spanSec = 259200 Then
             ComboBox2.SelectedItem = "3日間"
-        ElseIf val = 604800 Then
+        ElseIf spanSec = 604800 Then
             ComboBox2.SelectedItem = "7日間"
-        ElseIf val = 1209600 Then
+        ElseIf spanSec = 1209600 Then
             ComboBox2.SelectedItem = "14日間"
-        ElseIf val = 2419200 Then
+        ElseIf spanSec = 2419200 Then
             ComboBox2.SelectedItem = "28日間"
-        ElseIf val = 3456000 Then
+        ElseIf spanSec = 3456000 Then
             ComboBox2.SelectedItem = "40日間"
-        ElseIf val = 8640000 Then
+        ElseIf spanSec = 8640000 Then
             ComboBox2.SelectedItem = "100日間"
-        ElseIf val = 17280000 Then
+        ElseIf spanSec = 17280000 Then
             ComboBox2.SelectedItem = "200日間"
-        ElseIf val = 31536000 Then
+        ElseIf spanSec = 31536000 Then
             ComboBox2.SelectedItem = "365日間"
         Else
             ComboBox2.SelectedIndex = 0
