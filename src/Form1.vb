@@ -135,7 +135,7 @@ Public Class Form1
 
 
         ' データリスト表示
-        ListBox_Add(dataLen - 1, data1(dataLen - 1), data2(dataLen - 1), data4(dataLen - 1))
+        DataGridView_Add(dataLen - 1, data1(dataLen - 1), data2(dataLen - 1), data4(dataLen - 1))
 
         If dataLen >= dataLenMax Then
             ' 終了処理
@@ -211,21 +211,18 @@ Public Class Form1
     Private Sub MenuEnable(ByVal sw As Boolean)
 
         ' メニューの処理選択
-        Dim flg As Boolean = True
-
         開始ToolStripMenuItem.Enabled = sw
         停止ToolStripMenuItem.Enabled = Not sw
         対象のプロセスを指定ToolStripMenuItem.Enabled = sw
         名前を付けて画像を保存ToolStripMenuItem.Enabled = sw
         データをファイルに保存ToolStripMenuItem.Enabled = sw
         DetaToolStripMenuItem.Enabled = sw
-        対象のプロセスを指定ToolStripMenuItem.Enabled = sw
         グラフをファイルに保存ToolStripMenuItem.Enabled = sw
         詳細設定ToolStripMenuItem.Enabled = sw
 
         If sw = False Then
             MenuStrip1.BackColor = Color.Pink
-        ElseIf sw = flg Then
+        Else
             MenuStrip1.BackColor = Color.LightBlue
         End If
 
@@ -261,7 +258,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ListBox_Add(ByVal Num As Integer, ByVal Physi As Long, ByVal Virtual As Long, ByVal Comit As Long)
+    Private Sub DataGridView_Add(ByVal Num As Integer, ByVal Physical As Long, ByVal Virtual As Long, ByVal Commit As Long)
 
         With DataGridView1
 
@@ -273,9 +270,9 @@ Public Class Form1
 
             .Item(0, .RowCount - 1).Value = Num
             .Item(1, .RowCount - 1).Value = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            .Item(2, .RowCount - 1).Value = (Physi / 1024 / 1024).ToString("0.0") + "M (" + (Physi / 1024).ToString("0.0") + "K)"
+            .Item(2, .RowCount - 1).Value = (Physical / 1024 / 1024).ToString("0.0") + "M (" + (Physical / 1024).ToString("0.0") + "K)"
             .Item(3, .RowCount - 1).Value = (Virtual / 1024 / 1024).ToString("0.0") + "M (" + (Virtual / 1024).ToString("0.0") + "K)"
-            .Item(4, .RowCount - 1).Value = (Comit / 1024 / 1024).ToString("0.0") + "M (" + (Comit / 1024).ToString("0.0") + "K)"
+            .Item(4, .RowCount - 1).Value = (Commit / 1024 / 1024).ToString("0.0") + "M (" + (Commit / 1024).ToString("0.0") + "K)"
 
             .FirstDisplayedScrollingRowIndex = .RowCount - 1
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
