@@ -182,11 +182,11 @@ Module Mod_Chart
                 series1.ChartType = SeriesChartType.Line
         End Select
 
-        Dim intt As Integer
-        For intt = 0 To ChartData.Length - 1
+        Dim i As Integer
+        For i = 0 To ChartData.Length - 1
             ' VB "/" gives a Double, so X keeps fractions; 500 samples at 5 s reach X = 41.6
             ' minutes. Y turns bytes into MB: 3145728 bytes is 3.
-            series1.Points.AddXY((intt * TimerInterval) / XInterval, ChartData(intt) / (1024 * 1024))
+            series1.Points.AddXY((i * TimerInterval) / XInterval, ChartData(i) / (1024 * 1024))
         Next
 
         ch.Series.Add(series1)
